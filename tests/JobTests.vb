@@ -45,17 +45,17 @@ Public Class JobTests
 
     <Fact>
     Public Sub EmptyCodeIsRefused()
-        Dim message As String = Nothing
+        Dim caption As String = Nothing
         Dim informationShown = False
         Using timer As New Timer With {.Interval = 100, .Enabled = True}
             AddHandler timer.Tick, Sub()
                                        For Each box As Form In Application.OpenForms
-                                           If box.Text = "Code not genuine" Then message = box.Text : box.Close() : Exit For
+                                           If box.Text = "Code not genuine" Then caption = box.Text : box.Close() : Exit For
                                        Next
                                    End Sub
             Assert.Equal("", Check("", Sub() informationShown = True))
         End Using
-        Assert.Equal("Code not genuine", message)
+        Assert.Equal("Code not genuine", caption)
         Assert.False(informationShown)
     End Sub
 
