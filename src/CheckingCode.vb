@@ -37,6 +37,10 @@ Public Class CheckingCode
 
 
         Catch ex As Exception
+            If Not e.Cancelled Then
+                MsgBox("The code list couldn't be downloaded: " & e.Error.Message, MsgBoxStyle.Critical, "Download failed")
+                Me.Close()
+            End If
         End Try
     End Sub
     Private Function StripLast(ByVal flds As String, ByVal numflds As Integer) As String

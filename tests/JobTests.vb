@@ -27,12 +27,36 @@ Public Class JobTests
         Return File.ReadAllText(BrowserLog)
     End Function
 
+    ' Runs check while a timer closes the message box with the given caption, and after 5 s the checking window if it is stuck.
+    ' Gives whether the box showed and the window wasn't stuck.
+    Private Function BoxShows(ByVal caption As String, ByVal check As Action) As Boolean
+        Dim shown = False
+        Dim ticks = 0
+        Using timer As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler timer.Tick, Sub()
+                                       ticks += 1
+                                       For Each box As Form In Application.OpenForms
+                                           If box.Text = caption Then shown = True : box.Close() : Exit For
+                                       Next
+                                       If ticks = 50 Then shown = False : Forms.CheckingCode.Close()
+                                   End Sub
+            check()
+        End Using
+        Return shown
+    End Function
+
     <Fact>
     Public Sub GenuineCodeOpensItsUrlAndShowsIt()
         Dim shown As String = Nothing
         Dim given = Check("DP-1001", Sub() shown = Forms.Information.TextBox1.Text & " " & Forms.Information.TextBox2.Text & " " & Forms.Information.Button2.Enabled)
         Assert.Equal("http://downloads.example/files/setup.zip" & vbLf, given)
         Assert.Equal("DP-1001 http://downloads.example/files/setup.zip True", shown)
+
+        shown = Nothing
+        Forms.CheckingCode.WebClient1.Proxy = New Net.WebProxy("http://127.0.0.1:1")
+        Assert.True(BoxShows("Download failed", Sub() given = Check("DP-1001", Sub() shown = "Information")))
+        Assert.Equal("http://downloads.example/files/setup.zip" & vbLf, given)
+        Assert.Null(shown)
     End Sub
 
     <Fact>
@@ -45,17 +69,8 @@ Public Class JobTests
 
     <Fact>
     Public Sub EmptyCodeIsRefused()
-        Dim caption As String = Nothing
         Dim informationShown = False
-        Using timer As New Timer With {.Interval = 100, .Enabled = True}
-            AddHandler timer.Tick, Sub()
-                                       For Each box As Form In Application.OpenForms
-                                           If box.Text = "Code not genuine" Then caption = box.Text : box.Close() : Exit For
-                                       Next
-                                   End Sub
-            Assert.Equal("", Check("", Sub() informationShown = True))
-        End Using
-        Assert.Equal("Code not genuine", caption)
+        Assert.True(BoxShows("Code not genuine", Sub() Assert.Equal("", Check("", Sub() informationShown = True))))
         Assert.False(informationShown)
     End Sub
 
@@ -63,7 +78,7 @@ Public Class JobTests
     Public Sub CancelStopsTheCheck()
         Dim informationShown = False
         AddHandler Forms.CheckingCode.Shown, Sub() Forms.CheckingCode.Button1.PerformClick()
-        Assert.Equal("", Check("DP-1001", Sub() informationShown = True))
+        Assert.False(BoxShows("Download failed", Sub() Assert.Equal("", Check("DP-1001", Sub() informationShown = True))))
         Assert.False(informationShown)
     End Sub
 
