@@ -1,6 +1,6 @@
 Public Class CheckingCode
     Public lines() As String
-    Public flag As Boolean = False
+    Public genuine As Boolean = False
     Public hidden As Boolean = False
     Public downloadurl As String = ""
     Public code As String = ""
@@ -53,15 +53,15 @@ Public Class CheckingCode
             For Each line As String In lines
                 If Not String.IsNullOrEmpty(code) AndAlso line.Contains(code) Then
                     Me.Label1.Text = "Code genuine, fetching download link..."
-                    Dim z() As String
-                    z = Split(line, "|")
+                    Dim fields() As String
+                    fields = Split(line, "|")
                     Me.Label1.Text = "Recieved download link, opening..."
                     Try
                         If line.EndsWith("@hidden") Then
                             hidden = True
-                            downloadurl = z(1).Substring(0, z(1).Length - 7)
+                            downloadurl = fields(1).Substring(0, fields(1).Length - 7)
                         Else
-                            downloadurl = z(1)
+                            downloadurl = fields(1)
                             hidden = False
                         End If
                     Catch ex As Exception
@@ -72,14 +72,14 @@ Public Class CheckingCode
                         Process.Start("iexplore.exe", target.AbsoluteUri)
                     End If
                     Me.Label1.Text = "Closing..."
-                    flag = True
+                    genuine = True
                     Me.Close()
                     Exit For
                 Else
-                    flag = False
+                    genuine = False
                 End If
             Next
-            If flag = False Then
+            If genuine = False Then
                 MsgBox("The code: " & code & ", isn't genuine, please try again and make sure you entered it correctly.", MsgBoxStyle.Information, "Code not genuine")
                 Me.Close()
             Else
